@@ -33,14 +33,14 @@ Partial Public Class _Default
 
             Dim msg As MailMessageClass = New MailMessageClass
             msg.MessageSubject = textSubject.Text
-            msg.MessagePriority = MailPriority.amppNormal
+            msg.MessagePriority = MailPriority.MailPriorityNormal
             msg.MessageBody = textHtmlBody.Text
-            msg.MessageBodyFormat = MailFormat.ampfHTML
+            msg.MessageBodyFormat = MailFormat.MailFormatHtml
             msg.AltMessageBody = textBody.Text
             msg.MessageBodyCharset = "unicode"
-            msg.MessageBodyEncoding = MailEncoding.ampeHex
+            msg.MessageBodyEncoding = MailEncoding.MailEncodingQuotedPrintable
             msg.AltMessageBodyCharset = "unicode"
-            msg.AltMessageBodyEncoding = MailEncoding.ampeHex
+            msg.AltMessageBodyEncoding = MailEncoding.MailEncodingQuotedPrintable
 
             Dim addr As AddEmailLib.MailAddressClass = New AddEmailLib.MailAddressClass
             addr.Address = textSenderEmail.Text

@@ -34,22 +34,22 @@ Public Class Form1
 
             Dim message As New AddEmailLib.MailMessageClass
             message.MessageSubject = textSubject.Text
-            message.MessagePriority = AddEmailLib.MailPriority.mailNormal
+            message.MessagePriority = AddEmailLib.MailPriority.MailPriorityNormal
 
             ' NOTE: To select the natively Unicode-compatible MIME structure rather than 
             ' the traditional S/MIME structure, set the "MessageBodyEncoding" properties to
-            ' "mailBase64" or "mailQuotedPrintable". Set them to "mailBit7" or "mailBit8" 
-            ' to force S/MIME compatibility.
+            ' "MailEncodingBase64" or "MailEncodingQuotedPrintable". Set them to "MailEncoding7Bit"
+            ' or "MailEncoding8Bit" to force S/MIME compatibility.
 
             message.MessageBody = textHtmlBody.Text
-            message.MessageBodyFormat = AddEmailLib.MailFormat.mailHtml
+            message.MessageBodyFormat = AddEmailLib.MailFormat.MailFormatHtml
             message.AltMessageBody = textBody.Text
             message.MessageBodyCharset = "unicode"
             ' The HTML body and the text alternative get matching charset and encoding so both
             ' parts carry Unicode.
-            message.MessageBodyEncoding = AddEmailLib.MailEncoding.mailBase64
+            message.MessageBodyEncoding = AddEmailLib.MailEncoding.MailEncodingBase64
             message.AltMessageBodyCharset = "unicode"
-            message.AltMessageBodyEncoding = AddEmailLib.MailEncoding.mailBase64
+            message.AltMessageBodyEncoding = AddEmailLib.MailEncoding.MailEncodingBase64
 
             ' set the message Sender
             Dim sender1 As New AddEmailLib.MailAddressClass

@@ -49,9 +49,9 @@ Public Class Form1
       ' Create message object
       Dim msg As MailMessageClass = New MailMessageClass
       msg.MessageSubject = Me.textSubject.Text
-      msg.MessagePriority = MailPriority.Highest
+      msg.MessagePriority = MailPriority.MailPriorityHigh
       msg.MessageBody = Me.textHtmlBody.Text
-      msg.MessageBodyFormat = MailFormat.Html
+      msg.MessageBodyFormat = MailFormat.MailFormatHtml
       msg.AltMessageBody = Me.textBody.Text
 
       ' Sender

@@ -35,10 +35,10 @@ Public Class Form1
             Dim mailmsg As New AddEmailLib.MailMessageClass
 
             mailmsg.MessageSubject = Me.textSubject.Text
-            mailmsg.MessagePriority = AddEmailLib.MailPriority.mpHigh
+            mailmsg.MessagePriority = AddEmailLib.MailPriority.MailPriorityHigh
             mailmsg.MessageBody = Me.textHtmlBody.Text
             mailmsg.MessageBodyFormat =  _
-                AddEmailLib.MailFormat.mfHtml
+                AddEmailLib.MailFormat.MailFormatHtml
 
             Dim senderAddress As New AddEmailLib.MailAddressClass
             senderAddress.Address = Me.textSenderEmail.Text

@@ -63,9 +63,9 @@ Public Class Form1
             Dim mailMesg As New MailMessageClass()
 
             mailMesg.MessageSubject = textSubject.Text
-            mailMesg.MessagePriority = MailPriority.Low
+            mailMesg.MessagePriority = MailPriority.MailPriorityLow
             mailMesg.MessageBody = textHtmlBody.Text
-            mailMesg.MessageBodyFormat = MailFormat.Html
+            mailMesg.MessageBodyFormat = MailFormat.MailFormatHtml
             mailMesg.AltMessageBody = textBody.Text
 
             Dim SenderEmail As New MailAddressClass()
@@ -109,19 +109,19 @@ Public Class Form1
         End Try
     End Sub
 
-    Private Sub OnEmailStatusChange(ByVal messageNumber As Integer, ByVal newStatus As Integer) Handles objSmtpMail.EmailStatusChange
+    Private Sub OnEmailStatusChange(ByVal messageNumber As Integer, ByVal newStatus As Integer) Handles objSmtpMail.OnStatusChange
         Select Case newStatus
-            Case EmailStatusCodes.Queued
+            Case MailStatus.MailStatusQueued
                 textBoxStatus.Text = "Queued"
-            Case EmailStatusCodes.Sending
+            Case MailStatus.MailStatusSending
                 textBoxStatus.Text = "Sending..."
-            Case EmailStatusCodes.Canceled
+            Case MailStatus.MailStatusCanceled
                 textBoxStatus.Text = "Canceled"
                 buttonSend.Text = "Send!"
-            Case EmailStatusCodes.Sent
+            Case MailStatus.MailStatusSent
                 textBoxStatus.Text = "Sent successfully!"
                 buttonSend.Text = "Send!"
-            Case EmailStatusCodes.Error
+            Case MailStatus.MailStatusFailed
                 Dim errorCode As Integer = objSmtpMail.GetErrorCode(messageNumber)
                 Dim errorDescr As String = objSmtpMail.GetErrorDescription(messageNumber)
 
@@ -130,7 +130,7 @@ Public Class Form1
         End Select
     End Sub
 
-    Private Sub OnEmailProgress(ByVal messageNumber As Integer, ByVal bytesSent As Integer, ByVal bytesTotal As Integer) Handles objSmtpMail.EmailProgress
+    Private Sub OnEmailProgress(ByVal messageNumber As Integer, ByVal bytesSent As Integer, ByVal bytesTotal As Integer) Handles objSmtpMail.OnProgress
         textBoxStatus.Text = "Sending... " + bytesSent.ToString + " of " + bytesTotal.ToString + " bytes sent"
     End Sub
 

@@ -53,17 +53,17 @@ Public Class SendAsyncStatus
 
             ' A status outside these five cases leaves the label empty.
             Select Case smtp.GetStatus( messageNumber )
-            Case AddEmailLib.MailStatus.Queued
+            Case AddEmailLib.MailStatus.MailStatusQueued
                 labelStatus.Text = "Queued"
-            Case AddEmailLib.MailStatus.Sending
+            Case AddEmailLib.MailStatus.MailStatusSending
                 labelStatus.Text = "Sending..."
-            Case AddEmailLib.MailStatus.Canceled
+            Case AddEmailLib.MailStatus.MailStatusCanceled
                 labelStatus.Text = "Canceled"
                 hyperlinkBack.Visible = true
-            Case AddEmailLib.MailStatus.Sent
+            Case AddEmailLib.MailStatus.MailStatusSent
                 labelStatus.Text = "Sent successfully!"
                 hyperlinkBack.Visible = true
-            Case AddEmailLib.MailStatus.Failed
+            Case AddEmailLib.MailStatus.MailStatusFailed
                 ' The error is read only for failed messages. For example, code 5 with text "X"
                 ' shows "Send failed! Error 5. X".
                 strError = smtp.GetErrorDescription( messageNumber )

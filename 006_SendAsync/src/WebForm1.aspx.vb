@@ -84,9 +84,9 @@ Public Class WebForm1
             Dim message As New AddEmailLib.MailMessageClass
             
             message.MessageSubject =  textSubject.Text
-            message.MessagePriority = AddEmailLib.MailPriority.Normal
+            message.MessagePriority = AddEmailLib.MailPriority.MailPriorityNormal
             message.MessageBody =  textHtmlBody.Text 
-            message.MessageBodyFormat = AddEmailLib.MailFormat.Html
+            message.MessageBodyFormat = AddEmailLib.MailFormat.MailFormatHtml
             ' The HTML text is the main body; the plain text is the alternative part.
             message.AltMessageBody = textBody.Text
 

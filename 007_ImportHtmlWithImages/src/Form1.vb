@@ -14,7 +14,7 @@ Public Class Form1
 
             Dim Msg = New AddEmailLib.MailMessageClass
             Msg.MessageSubject = textSubject.Text
-            Msg.MessagePriority = AddEmailLib.MailPriority.mpHigh
+            Msg.MessagePriority = AddEmailLib.MailPriority.MailPriorityHigh
 
             Dim SenderAddress = New AddEmailLib.MailAddressClass
             SenderAddress.Address = Me.textSenderEmail.Text

@@ -205,8 +205,28 @@ namespace AddEmailLib {
         }
         
         public void Dispose() {
-            this.Finalize();
+            this.Release();
             System.GC.SuppressFinalize(this);
+        }
+        
+        /// <summary>
+        /// Unadvises every sink still listed and lets go of the connection point, as the last
+        /// remove does.
+        /// </summary>
+        private void Release() {
+            System.Threading.Monitor.Enter(this);
+            try {
+                if ((this.m_ConnectionPoint != null)) {
+                    foreach (_ISmtpMailEvents_SinkHelper sinkHelper in this.m_aEventSinkHelpers) {
+                        this.m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
+                    }
+                    this.m_ConnectionPoint = null;
+                    this.m_aEventSinkHelpers = null;
+                }
+            }
+            finally {
+                System.Threading.Monitor.Exit(this);
+            }
         }
     }
     
@@ -232,6 +252,31 @@ namespace AddEmailLib {
         /// </summary>
         [System.Runtime.InteropServices.DispIdAttribute(9)]
         void SaveToMemory([System.Runtime.InteropServices.OutAttribute()] System.IntPtr pData, out int pDataSize);
+        
+        string File { get; set; }
+        
+        bool Inline { get; set; }
+        
+        string ContentId { get; set; }
+    }
+    
+    public interface MailAttachment : IMailAttachment {
+    }
+    
+    public interface IMailAddress {
+        string Address { get; set; }
+        
+        string Name { get; set; }
+    }
+    
+    public interface MailAddress : IMailAddress {
+    }
+    
+    [System.Runtime.InteropServices.ClassInterfaceAttribute(System.Runtime.InteropServices.ClassInterfaceType.None)]
+    public class MailAddressClass : IMailAddress, MailAddress {
+        public virtual string Address { get; set; }
+        
+        public virtual string Name { get; set; }
     }
     
     /// <summary>
@@ -253,24 +298,46 @@ namespace AddEmailLib {
         
         [System.Runtime.InteropServices.DispIdAttribute(6)]
         void AddAttachment([System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.Interface)] MailAttachment attachment);
+        
+        string MessageSubject { get; set; }
+        
+        MailPriority MessagePriority { get; set; }
+        
+        string MessageBody { get; set; }
+        
+        MailFormat MessageBodyFormat { get; set; }
+        
+        string AltMessageBody { get; set; }
+        
+        string MessageBodyCharset { get; set; }
+        
+        MailEncoding MessageBodyEncoding { get; set; }
+        
+        string AltMessageBodyCharset { get; set; }
+        
+        MailEncoding AltMessageBodyEncoding { get; set; }
+        
+        MailAddress Sender { get; set; }
+        
+        void ImportHTML(string path);
+    }
+    
+    public interface MailMessage : IMailMessage {
     }
     
     /// <summary>
-    /// The component creates the object. These extern members have no managed body.
+    /// The stand-in in stubs/AddEmailLib gives these partial members their bodies.
     /// </summary>
-    [System.Runtime.InteropServices.ComImport()]
     [System.Runtime.InteropServices.GuidAttribute("74838786-F2DD-47E8-A45A-0EF9F1822AEB")]
     [System.Runtime.InteropServices.ClassInterfaceAttribute(System.Runtime.InteropServices.ClassInterfaceType.None)]
     [System.Runtime.InteropServices.ComConversionLoss()]
     [System.Runtime.InteropServices.TypeLibTypeAttribute(System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate)]
-    public class MailAttachmentClass : IMailAttachment, MailAttachment {
-        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+    public partial class MailAttachmentClass : IMailAttachment, MailAttachment {
         [System.Runtime.InteropServices.DispIdAttribute(8)]
-        public virtual extern void LoadFromMemory([System.Runtime.InteropServices.InAttribute()] ref byte data, [System.Runtime.InteropServices.InAttribute()] int size);
+        public virtual partial void LoadFromMemory([System.Runtime.InteropServices.InAttribute()] ref byte data, [System.Runtime.InteropServices.InAttribute()] int size);
         
-        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         [System.Runtime.InteropServices.DispIdAttribute(9)]
-        public virtual extern void SaveToMemory([System.Runtime.InteropServices.OutAttribute()] System.IntPtr pData, out int pDataSize);
+        public virtual partial void SaveToMemory([System.Runtime.InteropServices.OutAttribute()] System.IntPtr pData, out int pDataSize);
     }
     
     public enum MailEncoding {
@@ -286,26 +353,21 @@ namespace AddEmailLib {
         MailFormatHtml = 1,
     }
     
-    [System.Runtime.InteropServices.ComImport()]
     [System.Runtime.InteropServices.GuidAttribute("B8855113-D5AA-43A9-8BC2-05B0B5E2DCFF")]
     [System.Runtime.InteropServices.ClassInterfaceAttribute(System.Runtime.InteropServices.ClassInterfaceType.None)]
     [System.Runtime.InteropServices.TypeLibTypeAttribute(System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate)]
-    public class MailMessageClass : IMailMessage, MailMessage {
-        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+    public partial class MailMessageClass : IMailMessage, MailMessage {
         [System.Runtime.InteropServices.DispIdAttribute(3)]
-        public virtual extern void AddRecipient([System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.Interface)] MailAddress recipient);
+        public virtual partial void AddRecipient([System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.Interface)] MailAddress recipient);
         
-        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         [System.Runtime.InteropServices.DispIdAttribute(4)]
-        public virtual extern void AddCcRecipient([System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.Interface)] MailAddress recipient);
+        public virtual partial void AddCcRecipient([System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.Interface)] MailAddress recipient);
         
-        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         [System.Runtime.InteropServices.DispIdAttribute(5)]
-        public virtual extern void AddBccRecipient([System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.Interface)] MailAddress recipient);
+        public virtual partial void AddBccRecipient([System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.Interface)] MailAddress recipient);
         
-        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         [System.Runtime.InteropServices.DispIdAttribute(6)]
-        public virtual extern void AddAttachment([System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.Interface)] MailAttachment attachment);
+        public virtual partial void AddAttachment([System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.Interface)] MailAttachment attachment);
     }
     
     /// <summary>
@@ -379,55 +441,61 @@ namespace AddEmailLib {
         /// </summary>
         [System.Runtime.InteropServices.DispIdAttribute(16)]
         int SendScriptable([System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.Interface)] MailMessage message, [System.Runtime.InteropServices.InAttribute()] bool useSMTPServer, [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.Struct)] out object errorMessage);
+        
+        string SmtpServer { get; set; }
+        
+        int SmtpPort { get; set; }
+        
+        bool SmtpSSL { get; set; }
+        
+        string SmtpUsername { get; set; }
+        
+        string SmtpPassword { get; set; }
+        
+        bool SmtpSPA { get; set; }
+        
+        int SimpleSendAttachment(string from, string to, string subject, string body, string attachments, out string result);
     }
     
-    [System.Runtime.InteropServices.ComImport()]
+    public interface SmtpMail : ISmtpMail, _ISmtpMailEvents_Event {
+    }
+    
     [System.Runtime.InteropServices.GuidAttribute("EADEC7CB-6804-446F-AE39-AEA7A9C2E2FB")]
     [System.Runtime.InteropServices.ClassInterfaceAttribute(System.Runtime.InteropServices.ClassInterfaceType.None)]
     [System.Runtime.InteropServices.ComSourceInterfacesAttribute("AddEmailLib._ISmtpMailEvents\0\0")]
     [System.Runtime.InteropServices.TypeLibTypeAttribute(System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate)]
-    public class SmtpMailClass : ISmtpMail, SmtpMail, _ISmtpMailEvents_Event {
-        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+    public partial class SmtpMailClass : ISmtpMail, SmtpMail, _ISmtpMailEvents_Event {
         [System.Runtime.InteropServices.DispIdAttribute(5)]
-        public virtual extern int SimpleSend([System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.BStr)] string from, [System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.BStr)] string to, [System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.BStr)] string subject, [System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.BStr)] string body, [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.BStr)] out string result);
+        public virtual partial int SimpleSend([System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.BStr)] string from, [System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.BStr)] string to, [System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.BStr)] string subject, [System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.BStr)] string body, [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.BStr)] out string result);
         
-        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         [System.Runtime.InteropServices.DispIdAttribute(6)]
-        public virtual extern int Send([System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.Interface)] MailMessage message, [System.Runtime.InteropServices.InAttribute()] bool useSMTPServer, [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.BStr)] out string errorMessage);
+        public virtual partial int Send([System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.Interface)] MailMessage message, [System.Runtime.InteropServices.InAttribute()] bool useSMTPServer, [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.BStr)] out string errorMessage);
         
-        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         [System.Runtime.InteropServices.DispIdAttribute(7)]
-        public virtual extern int SendAsync([System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.Interface)] MailMessage message, [System.Runtime.InteropServices.InAttribute()] bool useSMTPServer);
+        public virtual partial int SendAsync([System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.Interface)] MailMessage message, [System.Runtime.InteropServices.InAttribute()] bool useSMTPServer);
         
-        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         [System.Runtime.InteropServices.DispIdAttribute(8)]
         [return: System.Runtime.InteropServices.ComAliasNameAttribute("AddEmailLib.MailStatus")]
-        public virtual extern MailStatus GetStatus([System.Runtime.InteropServices.InAttribute()] int messageNumber);
+        public virtual partial MailStatus GetStatus([System.Runtime.InteropServices.InAttribute()] int messageNumber);
         
-        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         [System.Runtime.InteropServices.DispIdAttribute(9)]
-        public virtual extern int GetErrorCode([System.Runtime.InteropServices.InAttribute()] int messageNumber);
+        public virtual partial int GetErrorCode([System.Runtime.InteropServices.InAttribute()] int messageNumber);
         
-        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         [return: System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.BStr)]
         [System.Runtime.InteropServices.DispIdAttribute(10)]
-        public virtual extern string GetErrorDescription([System.Runtime.InteropServices.InAttribute()] int messageNumber);
+        public virtual partial string GetErrorDescription([System.Runtime.InteropServices.InAttribute()] int messageNumber);
         
-        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         [System.Runtime.InteropServices.DispIdAttribute(11)]
-        public virtual extern void Cancel([System.Runtime.InteropServices.InAttribute()] int messageNumber);
+        public virtual partial void Cancel([System.Runtime.InteropServices.InAttribute()] int messageNumber);
         
-        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         [System.Runtime.InteropServices.DispIdAttribute(12)]
-        public virtual extern void CancelAll();
+        public virtual partial void CancelAll();
         
-        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         [System.Runtime.InteropServices.DispIdAttribute(15)]
-        public virtual extern int SimpleSendScriptable([System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.BStr)] string from, [System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.BStr)] string to, [System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.BStr)] string subject, [System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.BStr)] string body, [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.Struct)] out object result);
+        public virtual partial int SimpleSendScriptable([System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.BStr)] string from, [System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.BStr)] string to, [System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.BStr)] string subject, [System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.BStr)] string body, [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.Struct)] out object result);
         
-        [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         [System.Runtime.InteropServices.DispIdAttribute(16)]
-        public virtual extern int SendScriptable([System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.Interface)] MailMessage message, [System.Runtime.InteropServices.InAttribute()] bool useSMTPServer, [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.Struct)] out object errorMessage);
+        public virtual partial int SendScriptable([System.Runtime.InteropServices.InAttribute()] [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.Interface)] MailMessage message, [System.Runtime.InteropServices.InAttribute()] bool useSMTPServer, [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.Struct)] out object errorMessage);
     }
     
     [System.Runtime.InteropServices.ComImport()]
@@ -442,6 +510,14 @@ namespace AddEmailLib {
         [System.Runtime.InteropServices.DispIdAttribute(2)]
         [System.Runtime.InteropServices.PreserveSigAttribute()]
         void OnProgress([System.Runtime.InteropServices.InAttribute()] int messageNumber, [System.Runtime.InteropServices.InAttribute()] int bytesSent, [System.Runtime.InteropServices.InAttribute()] int bytesTotal);
+    }
+    
+    [System.Runtime.InteropServices.ComEventInterfaceAttribute(typeof(_ISmtpMailEvents), typeof(_ISmtpMailEvents_EventProvider))]
+    [System.Runtime.InteropServices.ComVisibleAttribute(false)]
+    public interface _ISmtpMailEvents_Event {
+        event _ISmtpMailEvents_OnStatusChangeEventHandler OnStatusChange;
+        
+        event _ISmtpMailEvents_OnProgressEventHandler OnProgress;
     }
     
     [System.Runtime.InteropServices.ComVisibleAttribute(false)]
