@@ -6,7 +6,6 @@ Public Class FormTests
     Implements IDisposable
 
     Private ReadOnly server As New MailServer()
-    Private Shared ReadOnly Root As String = Path.GetFullPath(Path.Combine(AppContext.BaseDirectory, "..", ".."))
 
     Public Sub Dispose() Implements IDisposable.Dispose
         server.Dispose()
