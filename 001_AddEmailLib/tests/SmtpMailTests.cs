@@ -128,7 +128,7 @@ public class SmtpMailTests : IDisposable {
         SmtpMailClass closed = new SmtpMailClass { SmtpServer = "127.0.0.1", SmtpPort = 1 };
         Assert.Equal((int)System.Net.Sockets.SocketError.ConnectionRefused, closed.SendScriptable(Message("to@example.com"), true, out object text));
         Assert.NotEqual("", text);
-        Assert.Equal(0, m_Server.Messages.Count);
+        Assert.Empty(m_Server.Messages);
     }
 
     [Fact]

@@ -143,9 +143,11 @@ namespace AddEmailLib {
         }
 
         public virtual partial void CancelAll() {
+            List<QueuedMessage> messages;
             lock (this.m_Messages) {
-                this.m_Messages.ForEach(queued => this.Cancel(queued.Number));
+                messages = this.m_Messages.ToList();
             }
+            messages.ForEach(queued => this.Cancel(queued.Number));
         }
 
         void UCOMIConnectionPointContainer.FindConnectionPoint(ref Guid riid, out UCOMIConnectionPoint ppCP) {
