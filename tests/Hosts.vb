@@ -1,5 +1,3 @@
-Imports System.Text.RegularExpressions
-
 Public Module Hosts
     Public ReadOnly Root As String = Path.GetFullPath(Path.Combine(AppContext.BaseDirectory, "..", ".."))
 
