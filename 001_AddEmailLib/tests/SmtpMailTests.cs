@@ -149,6 +149,9 @@ public class SmtpMailTests : IDisposable {
 
     [Fact]
     public void SendAsyncReportsEachStatusAndTheProgressThroughTheEvents() {
+        // xunit's own SynchronizationContext runs posts in any order: with none, the worker raises
+        // the events itself, in order.
+        SynchronizationContext.SetSynchronizationContext(null);
         SmtpMailClass smtp = Smtp();
         List<string> events = new List<string>();
         ManualResetEventSlim done = new ManualResetEventSlim();
