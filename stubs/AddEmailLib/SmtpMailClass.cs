@@ -18,6 +18,7 @@ namespace AddEmailLib {
     public partial class SmtpMailClass : UCOMIConnectionPointContainer {
         private readonly List<QueuedMessage> m_Messages = new List<QueuedMessage>();
         private readonly SynchronizationContext m_Context = SynchronizationContext.Current;
+        private readonly Queue<Action> m_Waiting = new Queue<Action>();
         private readonly EventConnectionPoint m_ConnectionPoint;
         private _ISmtpMailEvents_EventProvider m_EventProvider;
         private Task m_Worker = Task.FromResult(0);
@@ -266,10 +267,25 @@ namespace AddEmailLib {
             }
             if (this.m_Context == null) {
                 Array.ForEach(sinks, call);
+                return;
             }
-            else {
-                this.m_Context.Post(_ => Array.ForEach(sinks, call), null);
+            // Each post raises every event still waiting, in order: a context may run posts out
+            // of order (Mono's Windows Forms does).
+            lock (this.m_Waiting) {
+                this.m_Waiting.Enqueue(() => Array.ForEach(sinks, call));
             }
+            this.m_Context.Post(_ => {
+                while (true) {
+                    Action next;
+                    lock (this.m_Waiting) {
+                        if (this.m_Waiting.Count == 0) {
+                            return;
+                        }
+                        next = this.m_Waiting.Dequeue();
+                    }
+                    next();
+                }
+            }, null);
         }
 
         private sealed class QueuedMessage {
