@@ -85,9 +85,9 @@ Public NotInheritable Class WebApp
 
     ''' <summary>
     ''' GETs the page and, given fields, POSTs its form back as a browser does, with the hidden
-    ''' fields it sent. Gives the address and the status label of the last page.
+    ''' fields it sent. Gives the address, the status label and the Content-Type of the last page.
     ''' </summary>
-    Public Function Open(page As String, ParamArray fields() As String) As (Url As String, Status As String)
+    Public Function Open(page As String, ParamArray fields() As String) As (Url As String, Status As String, ContentType As String)
         Dim response = Request(page, Nothing)
         If fields.Length > 0 Then
             Dim form = Regex.Matches(response.Text, "<input type=""hidden"" name=""([^""]+)"" id=""[^""]+"" value=""([^""]*)""").Cast(Of Match).Select(Function(m) m.Groups(1).Value & "=" & Uri.EscapeDataString(m.Groups(2).Value)).ToList()
@@ -97,10 +97,10 @@ Public NotInheritable Class WebApp
             response = Request(page, String.Join("&", form))
         End If
         Dim status = Regex.Match(response.Text, "<span id=""(labelStatus|validator1)""[^>]*>([^<]*)<")
-        Return (response.Url, Net.WebUtility.HtmlDecode(status.Groups(2).Value) & If(response.Text.Contains("id=""hyperlinkBack"""), " [Back]", ""))
+        Return (response.Url, Net.WebUtility.HtmlDecode(status.Groups(2).Value) & If(response.Text.Contains("id=""hyperlinkBack"""), " [Back]", ""), response.ContentType)
     End Function
 
-    Private Function Request(page As String, form As String) As (Url As String, Text As String)
+    Private Function Request(page As String, form As String) As (Url As String, Text As String, ContentType As String)
         Dim web = CType(Net.WebRequest.Create("http://127.0.0.1:" & port & "/" & page), Net.HttpWebRequest)
         web.CookieContainer = cookies
         web.Timeout = 120000
@@ -112,7 +112,7 @@ Public NotInheritable Class WebApp
             End Using
         End If
         Using response = web.GetResponse(), reader As New StreamReader(response.GetResponseStream())
-            Return (response.ResponseUri.PathAndQuery, reader.ReadToEnd())
+            Return (response.ResponseUri.PathAndQuery, reader.ReadToEnd(), response.ContentType)
         End Using
     End Function
 

@@ -14,8 +14,9 @@ Public Class WebTests
     <Fact>
     Public Sub UnicodeMailPageSendsBothBodiesInUtf16()
         Using app As New WebApp("002_UnicodeMail/src")
-            Assert.Equal("Sent successfully!", app.Open("Default.aspx", "textSmtpServer", "127.0.0.1", "textSmtpPort", server.Port.ToString(), "textSenderEmail", "me@example.com", "textToEmail", "to@example.com",
-                                                         "textSubject", "Web", "textHtmlBody", "<b>Привет</b>", "textBody", "Привет", "buttonSend", "Send!").Status)
+            Dim sent = app.Open("Default.aspx", "textSmtpServer", "127.0.0.1", "textSmtpPort", server.Port.ToString(), "textSenderEmail", "me@example.com", "textToEmail", "to@example.com",
+                                "textSubject", "Web", "textHtmlBody", "<b>Привет</b>", "textBody", "Привет", "buttonSend", "Send!")
+            Assert.Equal(("Sent successfully!", "text/html; charset=utf-8"), (sent.Status, sent.ContentType))
         End Using
         Dim mail = server.NextMessage()
         Assert.Equal(("me@example.com", "to@example.com"), (mail.From.ToString(), mail.To.ToString()))
@@ -42,11 +43,11 @@ Public Class WebTests
     <InlineData("Home.aspx")>
     Public Sub SimpleSendPagesSendToEachListedRecipient(page As String)
         Using app As New WebApp("008_SimpleSend/src")
-            Assert.Equal("Sent successfully.", app.Open(page, "textSmtpServer", "127.0.0.1", "textSmtpPort", server.Port.ToString(), "textFrom", "me@example.com", "textTo", "one@example.com;two@example.com",
+            Assert.Equal("Sent successfully.", app.Open(page, "textSmtpServer", "127.0.0.1", "textSmtpPort", server.Port.ToString(), "textFrom", "Named Sender <named@example.com>", "textTo", "one@example.com;two@example.com",
                                                      "textSubject", page, "textMessage", "Hello", "buttonSend", "Send").Status)
         End Using
         Dim mail = server.NextMessage()
-        Assert.Equal((page, "one@example.com, two@example.com"), (mail.Subject, mail.Headers("X-RcptTo")))
+        Assert.Equal((page, "Named Sender", "one@example.com, two@example.com"), (mail.Subject, mail.From.Mailboxes.Single().Name, mail.Headers("X-RcptTo")))
         Assert.Equal("Hello", mail.TextBody.Trim())
     End Sub
 End Class

@@ -1,4 +1,4 @@
-<%@ Page Language="C#" AutoEventWireup="false" ValidateRequest="false" Inherits="UnicodeMail._Default" %>
+<%@ Page Language="C#" AutoEventWireup="false" ValidateRequest="false" ContentType="text/html; charset=utf-8" Inherits="UnicodeMail._Default" %>
 <html>
 <body>
 <form id="form1" runat="server">

@@ -1,4 +1,4 @@
-<%@ Page Language="C#" AutoEventWireup="false" Inherits="SendAsync.SendAsyncStatus" %>
+<%@ Page Language="C#" AutoEventWireup="false" ContentType="text/html; charset=utf-8" Inherits="SendAsync.SendAsyncStatus" %>
 <html>
 <body>
 <form runat="server">

@@ -1,4 +1,4 @@
-<%@ Page Language="C#" AutoEventWireup="false" ValidateRequest="false" Inherits="SendAsync.WebForm1" %>
+<%@ Page Language="C#" AutoEventWireup="false" ValidateRequest="false" ContentType="text/html; charset=utf-8" Inherits="SendAsync.WebForm1" %>
 <html>
 <body>
 <form runat="server">

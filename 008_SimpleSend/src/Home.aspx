@@ -1,4 +1,4 @@
-<%@ Page Language="C#" AutoEventWireup="false" Src="Home.aspx.cs" Inherits="SimpleSend.WebForm1" %>
+<%@ Page Language="C#" AutoEventWireup="false" ValidateRequest="false" Src="Home.aspx.cs" ContentType="text/html; charset=utf-8" Inherits="SimpleSend.WebForm1" %>
 <html>
 <body>
 <form runat="server">
