@@ -27,7 +27,7 @@ End Module
 
 ''' <summary>
 ''' Debian's aiosmtpd on 127.0.0.1, on a free port, keeping each message it receives as a file in
-''' a Maildir of its own.
+''' a Maildir of its own, refusing mail to nobody@ as refusing_mailbox.py says.
 ''' </summary>
 Public NotInheritable Class MailServer
     Implements IDisposable
@@ -40,7 +40,7 @@ Public NotInheritable Class MailServer
         For Each name In {"tmp", "new", "cur"}
             Directory.CreateDirectory(Path.Combine(folder, name))
         Next
-        server = Process.Start(New ProcessStartInfo("/usr/bin/python3", "-m aiosmtpd -n -l 127.0.0.1:" & Port & " -c aiosmtpd.handlers.Mailbox " & folder) With {.UseShellExecute = False})
+        server = Process.Start(New ProcessStartInfo("/usr/bin/python3", "-m aiosmtpd -n -l 127.0.0.1:" & Port & " -c refusing_mailbox.RefusingMailbox " & folder) With {.UseShellExecute = False, .WorkingDirectory = Path.Combine(Root, "tests")})
         WaitUntilListening(Port)
     End Sub
 

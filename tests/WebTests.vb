@@ -35,6 +35,9 @@ Public Class WebTests
             Assert.True(Threading.SpinWait.SpinUntil(Function() app.Open(queued.Url.TrimStart("/"c)).Status = "Sent successfully! [Back]", 20000))
             Assert.Equal("SmtpMail never gave the message number 2." & vbLf & "Parameter name: messageNumber", app.Open("SendAsyncStatus.aspx?MessageNumber=2").Status)
             Assert.Equal("Error! Request doesn't contain MessageNumber", app.Open("SendAsyncStatus.aspx").Status)
+            Dim refused = app.Open("WebForm1.aspx", "textSmtpServer", "127.0.0.1", "textSmtpPort", server.Port.ToString(), "textSenderEmail", "me@example.com", "textToEmail", "nobody@example.com", "buttonSend", "Send!")
+            Assert.True(Threading.SpinWait.SpinUntil(Function() app.Open(refused.Url.TrimStart("/"c)).Status.EndsWith("[Back]"), 20000))
+            Assert.Equal("Send failed! Error 550. 5.1.1 <nobody@example.com>: Recipient address rejected: User unknown [Back]", app.Open(refused.Url.TrimStart("/"c)).Status)
         End Using
     End Sub
 
@@ -45,6 +48,7 @@ Public Class WebTests
         Using app As New WebApp("008_SimpleSend/src")
             Assert.Equal("Sent successfully.", app.Open(page, "textSmtpServer", "127.0.0.1", "textSmtpPort", server.Port.ToString(), "textFrom", "Named Sender <named@example.com>", "textTo", "one@example.com;two@example.com",
                                                      "textSubject", page, "textMessage", "Hello", "buttonSend", "Send").Status)
+            Assert.EndsWith(". 5.1.1 <nobody@example.com>: Recipient address rejected: User unknown", app.Open(page, "textSmtpServer", "127.0.0.1", "textSmtpPort", server.Port.ToString(), "textFrom", "me@example.com", "textTo", "nobody@example.com", "buttonSend", "Send").Status)
         End Using
         Dim mail = server.NextMessage()
         Assert.Equal((page, "Named Sender", "one@example.com, two@example.com"), (mail.Subject, mail.From.Mailboxes.Single().Name, mail.Headers("X-RcptTo")))

@@ -68,12 +68,12 @@ Public Class SendAsyncStatus
                 ' shows "Send failed! Error 5. X".
                 strError = smtp.GetErrorDescription( messageNumber )
                 nErrorCode = smtp.GetErrorCode( messageNumber )
-                labelStatus.Text = "Send failed! Error " & nErrorCode.ToString & ". " & strError
+                labelStatus.Text = "Send failed! Error " & nErrorCode.ToString & ". " & Server.HtmlEncode(strError)
                 hyperlinkBack.Visible = true
             End Select
 
         Catch oException As Exception
-            labelStatus.Text = oException.Message
+            labelStatus.Text = Server.HtmlEncode(oException.Message)
         End Try
 
         'Put user code to initialize the page here

@@ -122,7 +122,7 @@ Public Class WebForm1
             Response.Redirect( redirectUrl )
 
         Catch oException As Exception
-            validator1.ErrorMessage = oException.Message
+            validator1.ErrorMessage = Server.HtmlEncode(oException.Message)
             validator1.IsValid = False
         End Try
 

@@ -32,11 +32,11 @@ Public Class _Default
             If iErr = 0 Then
                 labelStatus.Text = "Sent successfully."
             Else
-                labelStatus.Text = "Error " + iErr.ToString + ". " + itsError
+                labelStatus.Text = "Error " + iErr.ToString + ". " + Server.HtmlEncode(itsError)
             End If
 
         Catch ex As Exception
-            validator1.ErrorMessage = ex.Message
+            validator1.ErrorMessage = Server.HtmlEncode(ex.Message)
             validator1.IsValid = False
         End Try
 
