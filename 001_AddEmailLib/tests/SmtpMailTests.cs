@@ -155,12 +155,17 @@ public class SmtpMailTests : IDisposable {
         SmtpMailClass smtp = Smtp();
         List<string> events = new List<string>();
         ManualResetEventSlim done = new ManualResetEventSlim();
-        smtp.OnStatusChange += (number, status) => {
+        _ISmtpMailEvents_OnStatusChangeEventHandler statusChange = (number, status) => {
             lock (events) events.Add(number + ":" + (MailStatus)status);
             if (status >= (int)MailStatus.MailStatusSent) done.Set();
         };
         int lastSent = 0, total = 0;
-        smtp.OnProgress += (number, sent, size) => { lastSent = sent; total = size; };
+        _ISmtpMailEvents_OnProgressEventHandler progress = (number, sent, size) => { lastSent = sent; total = size; };
+        // Removing a handler before any was added does nothing.
+        smtp.OnStatusChange -= statusChange;
+        smtp.OnProgress -= progress;
+        smtp.OnStatusChange += statusChange;
+        smtp.OnProgress += progress;
 
         int messageNumber = smtp.SendAsync(Message("to@example.com"), true);
 
@@ -171,6 +176,12 @@ public class SmtpMailTests : IDisposable {
         Assert.Equal((0, ""), (smtp.GetErrorCode(1), smtp.GetErrorDescription(1)));
         Assert.True(total > 0 && lastSent == total, lastSent + " of " + total);
         Assert.Equal("to@example.com", m_Server.Next().Recipients.Single());
+
+        // The last remove lets go of the connection point; removing again after it does nothing.
+        smtp.OnProgress -= progress;
+        smtp.OnStatusChange -= statusChange;
+        smtp.OnProgress -= progress;
+        smtp.OnStatusChange -= statusChange;
     }
 
     [Fact]

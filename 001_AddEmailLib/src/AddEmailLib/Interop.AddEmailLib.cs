@@ -107,6 +107,10 @@ namespace AddEmailLib {
             remove {
                 System.Threading.Monitor.Enter(this);
                 try {
+                    // Before the first add and after the last remove there is no list to search.
+                    if ((this.m_aEventSinkHelpers == null)) {
+                        return;
+                    }
                     int count = this.m_aEventSinkHelpers.Count;
                     int index = 0;
                     for (
@@ -128,10 +132,12 @@ namespace AddEmailLib {
                             // the only entry left, whether it served OnProgress or OnStatusChange.
                             // For example, one progress sink and one status sink give count 2, and
                             // the connection point stays open. Only when the last sink goes is it
-                            // released and the list dropped, so the next add starts again through
-                            // Init.
+                            // released (a managed one holds no COM reference to release) and
+                            // the list dropped, so the next add starts again through Init.
                             if ((count <= 1)) {
-                                System.Runtime.InteropServices.Marshal.ReleaseComObject(this.m_ConnectionPoint);
+                                if (System.Runtime.InteropServices.Marshal.IsComObject(this.m_ConnectionPoint)) {
+                                    System.Runtime.InteropServices.Marshal.ReleaseComObject(this.m_ConnectionPoint);
+                                }
                                 this.m_ConnectionPoint = null;
                                 this.m_aEventSinkHelpers = null;
                             }
@@ -170,6 +176,10 @@ namespace AddEmailLib {
             remove {
                 System.Threading.Monitor.Enter(this);
                 try {
+                    // Before the first add and after the last remove there is no list to search.
+                    if ((this.m_aEventSinkHelpers == null)) {
+                        return;
+                    }
                     int count = this.m_aEventSinkHelpers.Count;
                     int index = 0;
                     for (
@@ -182,7 +192,9 @@ namespace AddEmailLib {
                             this.m_aEventSinkHelpers.RemoveAt(index);
                             this.m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
                             if ((count <= 1)) {
-                                System.Runtime.InteropServices.Marshal.ReleaseComObject(this.m_ConnectionPoint);
+                                if (System.Runtime.InteropServices.Marshal.IsComObject(this.m_ConnectionPoint)) {
+                                    System.Runtime.InteropServices.Marshal.ReleaseComObject(this.m_ConnectionPoint);
+                                }
                                 this.m_ConnectionPoint = null;
                                 this.m_aEventSinkHelpers = null;
                             }
