@@ -29,6 +29,7 @@ Public Class Form1
       ' The same file can be added twice, and each entry becomes its own attachment.
       Me.listAttachments.Items.Add(dlg.FileName)
     End If
+    dlg.Dispose()
   End Sub
 
 

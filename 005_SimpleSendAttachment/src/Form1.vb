@@ -135,6 +135,7 @@ Partial Public Class Form1
 			'If user chose a file, add it to the attachment list
 			listAttachments.Items.Add(open.FileName)
 		End If
+		open.Dispose()
 	End Sub
 #End Region
 

@@ -38,6 +38,7 @@ Public Class Form1
         If ofd.ShowDialog = DialogResult.OK Then
             listAttachments.Items.Add(ofd.FileName)
         End If
+        ofd.Dispose()
     End Sub
 
     Private Sub buttonSend_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles buttonSend.Click
