@@ -36,8 +36,7 @@ Public Class WebTests
             Assert.Equal("SmtpMail never gave the message number 2." & vbLf & "Parameter name: messageNumber", app.Open("SendAsyncStatus.aspx?MessageNumber=2").Status)
             Assert.Equal("Error! Request doesn't contain MessageNumber", app.Open("SendAsyncStatus.aspx").Status)
             Dim refused = app.Open("WebForm1.aspx", "textSmtpServer", "127.0.0.1", "textSmtpPort", server.Port.ToString(), "textSenderEmail", "me@example.com", "textToEmail", "nobody@example.com", "buttonSend", "Send!")
-            Assert.True(Threading.SpinWait.SpinUntil(Function() app.Open(refused.Url.TrimStart("/"c)).Status.EndsWith("[Back]"), 20000))
-            Assert.Equal("Send failed! Error 550. 5.1.1 <nobody@example.com>: Recipient address rejected: User unknown [Back]", app.Open(refused.Url.TrimStart("/"c)).Status)
+            Assert.True(Threading.SpinWait.SpinUntil(Function() app.Open(refused.Url.TrimStart("/"c)).Status = "Send failed! Error 550. 5.1.1 <nobody@example.com>: Recipient address rejected: User unknown [Back]", 20000))
         End Using
     End Sub
 
