@@ -88,7 +88,7 @@ Public Class Form1
         Catch ex As Exception
             ' Only exceptions land here, in a dialog with just an OK button; textBoxStatus keeps
             ' its previous text.
-            MsgBox(ex.Message, 0 + 0, "Error!")
+            MsgBox(ex.Message, MsgBoxStyle.OkOnly, "Error!")
         End Try
     End Sub
 

@@ -111,7 +111,7 @@ Partial Public Class Form1
 				textStatus.Text = "Error " + intError.ToString + ". " + strError
 			End If
 		Catch ex As Exception
-			MsgBox(ex.Message, 0, "Error!")
+			MsgBox(ex.Message, MsgBoxStyle.OkOnly, "Error!")
 
 			'This message will appear if the AddEmailLib.dll was not
 			'properly registered on the user's computer, if the 
