@@ -73,7 +73,7 @@ namespace AddEmailLib {
             // The IID has to name the outgoing interface the sink implements, or the connection
             // point found here won't accept this sink in Advise.
             this.m_ConnectionPointContainer.FindConnectionPoint(ref eventsGuid, out connectionPoint);
-            this.m_ConnectionPoint = ((System.Runtime.InteropServices.UCOMIConnectionPoint)(connectionPoint));
+            this.m_ConnectionPoint = connectionPoint;
             this.m_aEventSinkHelpers = new System.Collections.ArrayList();
         }
         
